@@ -124,6 +124,8 @@ Partial Class Form1
         Width = 550
         Height = 475
         StartPosition = FormStartPosition.CenterScreen
+        ResumeLayout(False)
+        PerformLayout()
 
         AddHandler btnAbsoluteZero.Click, AddressOf btnAbsoluteZero_Click
         AddHandler btnCtoKf.Click, AddressOf btnCtoKf_Click

@@ -55,9 +55,13 @@ Public Class Form1Tests
     End Function
 
     <Fact>
-    Public Sub StartChecksCelsiusAndLocksHistory()
+    Public Sub StartChecksCelsiusLocksHistoryAndLaysOut()
         Assert.True(CType(Field("rbCelsius"), RadioButton).Checked)
         Assert.True(CType(Field("txtHistory"), TextBox).ReadOnly)
+        Dim laidOut = False
+        AddHandler form.Layout, Sub() laidOut = True
+        form.PerformLayout()
+        Assert.True(laidOut)
     End Sub
 
     <Fact>
